@@ -1,0 +1,11 @@
+''' <summary>
+''' About window; its layout and texts are set in InitializeComponent.
+''' </summary>
+Public Class Form2
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+
+        Me.Close()
+
+    End Sub
+End Class
