@@ -131,6 +131,7 @@ Public Class JobTests
     Public Sub SerialRegistrationUnlocksTheMainWindow()
         EmptyCount()
         Dim main = Launch()
+        Assert.That(main.txtKekka.Enabled, [Is].False, "an empty count locks")
         main.シリアルナンバー登録SToolStripMenuItem.PerformClick()
         Global.rTimeDiff.My.MyProject.Forms.fmSN.btnSNClose.PerformClick()
         Assert.That(Application.OpenForms.OfType(Of Global.rTimeDiff.fmSN), [Is].Empty)

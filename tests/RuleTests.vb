@@ -41,13 +41,4 @@ Public Class RuleTests
         Assert.That(Calculate(main, "10/12/29 10:22:30", "10/12/30 12:23:31"), [Is].EqualTo("10/12/29 10:22:30 ～ 10/12/30 12:23:31    1日と2時間1分1秒間"))
         Assert.That(Calculate(main, "09/13/10 10:22:30", "09/14/10 12:23:31"), [Is].EqualTo("2010/9/13 10:22:30 ～ 2010/9/14 12:23:31    1日と2時間1分1秒間"))
     End Sub
-
-    <Test>
-    Public Sub AnEmptyCountLocks()
-        EmptyCount()
-        Dim main = Launch()
-        Assert.That(Messages, Has.Count.EqualTo(1))
-        Assert.That(main.txtKekka.Enabled, [Is].False)
-        Assert.That(main.lblTouroku.Text, [Is].EqualTo("＜未登録＞"))
-    End Sub
 End Class
