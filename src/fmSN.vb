@@ -52,6 +52,7 @@ Public Class fmSN
             Form1.btnClipBdCopy.Visible = True
             Form1.txtKekka.BackColor = Color.SpringGreen
             Form1.txtKekka.Enabled = True
+            Form1.lblTouroku.Visible = True
             Form1.lblTouroku.ForeColor = Color.Blue
             Form1.lblTouroku.Text = "＜登録済＞"
             MsgBox("ご購入ありがとうございました。", , "シリアルナンバーOK")
