@@ -128,7 +128,7 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub SerialRegistrationUnlocksTheMainWindow()
+    Public Sub SerialRegistrationUnlocksTheMainWindowLockedOrCounted()
         EmptyCount()
         Dim main = Launch()
         Assert.That(main.txtKekka.Enabled, [Is].False, "an empty count locks")
@@ -151,5 +151,15 @@ Public Class JobTests
         Assert.That(main.txtKekka.BackColor, [Is].EqualTo(Color.SpringGreen))
         Assert.That(main.lblTouroku.Text, [Is].EqualTo("＜登録済＞"))
         Assert.That(main.シリアルナンバー登録SToolStripMenuItem.Enabled, [Is].False)
+        File.Delete(IniPath)
+        Relaunch()
+        main = Relaunch()
+        Assert.That(main.lblTouroku.Visible, [Is].False, "a counted launch hides the label")
+        main.シリアルナンバー登録SToolStripMenuItem.PerformClick()
+        serial = Global.rTimeDiff.My.MyProject.Forms.fmSN
+        serial.txtSN.Text = "SERIAL-NUMBER-PLACEHOLDER"
+        serial.btnSNTouroku.PerformClick()
+        Assert.That(main.lblTouroku.Visible, [Is].True)
+        Assert.That(main.lblTouroku.Text, [Is].EqualTo("＜登録済＞"))
     End Sub
 End Class
