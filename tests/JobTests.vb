@@ -99,10 +99,13 @@ Public Class JobTests
     End Sub
 
     <Test>
-    Public Sub ExitButtonAndMenuEndTheProcess()
+    Public Sub ExitButtonAndMenuEndTheProcessAfterAMessageBox()
         For Each clicks In {({536, 175}), ({50, 13, 60, 37})}
             Dim window As String = Nothing
             Using program = StartProgram(window)
+                ClickAt(window, 345, 76)
+                Assert.That(Run("timeout", "20 xdotool search --sync --onlyvisible --name ""^rTimeDiff$"""), [Is].Not.Empty, "the empty fields' message box")
+                Run("xdotool", "key Return")
                 For i = 0 To clicks.Length - 1 Step 2
                     ClickAt(window, clicks(i), clicks(i + 1))
                 Next
