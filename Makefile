@@ -12,7 +12,8 @@ build: stubs/libkernel32.so
 test: build
 	$(XVFB) $(RUN) mono $(NUNIT) --noresult tests/bin/Debug/net48/rTimeDiff.Tests.dll
 
-start: build
+start: stubs/libkernel32.so
+	dotnet build src/rTimeDiff.vbproj
 	$(if $(DISPLAY),,$(XVFB)) $(RUN) mono src/bin/Debug/net48/rTimeDiff.exe
 
 .PHONY: build test start
