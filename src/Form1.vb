@@ -319,7 +319,12 @@ Public Class Form1
             Dim sizeDiff As Integer = 0
             sizeDiff = checkPoint - size - 1
 
-            sTime = CInt(Mid(kakuninStr, size + 1, sizeDiff))
+            Try
+                sTime = CInt(Mid(kakuninStr, size + 1, sizeDiff))
+            Catch ex As Exception
+                MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
+                Exit Sub
+            End Try
 
             ' In year/month/day style, a middle field up to 12 goes to DateDiff as typed. A value
             ' from 13 to 31 can only be a day, so the text is reordered as month/day/year.
@@ -372,14 +377,24 @@ mmddyy_Code:
         size = InStr(kakuninStr, "/")
         checkPoint = InStr(size + 1, kakuninStr, "/")
 
-        monthS = Mid(kakuninStr, 1, size - 1)             '// 月
+        Try
+            monthS = Mid(kakuninStr, 1, size - 1)             '// 月
+        Catch ex As Exception
+            MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
+            Exit Sub
+        End Try
         If monthS < 13 Then
         Else
             MsgBox("開始日＆時刻の入力形式に誤りがあります。入力例：11/28/10 14:18:17 など")
             Exit Sub
         End If
 
-        dayStart = Mid(kakuninStr, size + 1, checkPoint - size - 1) '// 日
+        Try
+            dayStart = Mid(kakuninStr, size + 1, checkPoint - size - 1) '// 日
+        Catch ex As Exception
+            MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
+            Exit Sub
+        End Try
         If dayStart < 32 Then
         Else
             MsgBox("開始日＆時刻入力形式に誤りがあります。例：11/28/10 14:22:08 など")
@@ -389,8 +404,13 @@ mmddyy_Code:
         colonPoint = InStr(kakuninStr, ":")        '// 時間があるかないかチェックし　なければその場合０：００：００を補足する。
         If colonPoint = 0 Then
             kakuninStr = kakuninStr & " 00:00:00"    '// 時間　＝　０とする
-            ' Without a time, the year is the two characters after the second slash.
-            townshipStart = Mid(kakuninStr, checkPoint + 1, 2)
+            ' Without a time, the year runs from after the second slash up to the space added above.
+            Try
+                townshipStart = Split(Mid(kakuninStr, checkPoint + 1), " ")(0)
+            Catch ex As Exception
+                MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
+                Exit Sub
+            End Try
             ' Only the start field sets this flag, yet it decides how both fields are shown in the
             ' result.
             blnHizukeOnly = True
@@ -455,7 +475,12 @@ mmddyy_Code:
         checkPoint = InStr(size + 1, kakuninStr2, "/")
 
         monthS = 0
-        monthS = Mid(kakuninStr2, 1, size - 1)             '//月
+        Try
+            monthS = Mid(kakuninStr2, 1, size - 1)             '//月
+        Catch ex As Exception
+            MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
+            Exit Sub
+        End Try
         If monthS < 13 Then
         Else
             MsgBox("終了日＆時刻の入力形式に誤りがあります。 入力例：09/29/10 15:06:59 など")
@@ -463,7 +488,12 @@ mmddyy_Code:
         End If
 
         dayStart = 0
-        dayStart = Mid(kakuninStr2, size + 1, checkPoint - size - 1) '// 日
+        Try
+            dayStart = Mid(kakuninStr2, size + 1, checkPoint - size - 1) '// 日
+        Catch ex As Exception
+            MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
+            Exit Sub
+        End Try
         If dayStart < 32 Then
         Else
             MsgBox("終了日＆時刻の入力形式に誤りがあります。 入力例：09/29/10 15:08:29 など")
@@ -474,7 +504,12 @@ mmddyy_Code:
         colonPoint = InStr(kakuninStr2, ":")       '// 時間があるかないかをチェックする作業
         If colonPoint = 0 Then
             townshipStart = 0
-            townshipStart = Mid(kakuninStr2, checkPoint + 1, 2)
+            Try
+                townshipStart = Split(Mid(kakuninStr2, checkPoint + 1), " ")(0)
+            Catch ex As Exception
+                MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
+                Exit Sub
+            End Try
         Else
             Try
                 townshipStart = 0
