@@ -50,16 +50,16 @@ Public Class Form1
 
         Try
             ' DateDiff parses both strings with the current culture and throws on text it cannot
-            ' read. An empty result tells callers the calculation failed.
-            seconds = DateDiff("s", startTimeA, endTimeB)
+            ' read. An empty result tells callers the calculation failed. An end before the start
+            ' gives the same difference as the other way round.
+            seconds = Math.Abs(DateDiff("s", startTimeA, endTimeB))
 
         Catch ex As Exception
             MsgBox("正しい入力形式で入力して下さい。 例）2010/09/29 11:38:19 など")
             Return ""
         End Try
 
-        ' DateDiff returns whole seconds, so these integer ranges leave no gaps for non-negative
-        ' values.
+        ' DateDiff returns whole seconds, so these integer ranges leave no gaps.
         Select Case seconds
             Case 0 To 59
                 kekkaStr = seconds & "秒"  ' 秒数が59秒までであれば秒数のみ表示
@@ -332,6 +332,7 @@ Public Class Form1
                 GoTo calculateJanpStart
             ElseIf sTime > 31 Then
                 MsgBox("入力形式を確認して下さい。例：2010/09/29 13:28 など")
+                Exit Sub
             Else
                 GoTo mmddyy_Code
             End If
@@ -423,6 +424,7 @@ mmddyy_Code:
                 townshipStart = Mid(kakuninStr, checkPoint + 1, ((colonPoint) - checkPoint) - 3)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
+                Exit Sub
             End Try
         End If
 
@@ -516,6 +518,7 @@ mmddyy_Code:
                 townshipStart = Mid(kakuninStr2, checkPoint + 1, (colonPoint - checkPoint) - 3)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
+                Exit Sub
             End Try
         End If
 
