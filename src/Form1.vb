@@ -46,7 +46,7 @@ Public Class Form1
 
 
         Dim kekkaStr As String '結果用文字列
-        Dim seconds, jikan, kane, mikka As Double   '秒数　時間　金　日 の入れものとなる変数
+        Dim seconds, minutes, hours, days As Double   '秒数　分　時間　日 の入れものとなる変数
 
         Try
             ' DateDiff parses both strings with the current culture and throws on text it cannot
@@ -65,37 +65,36 @@ Public Class Form1
                 kekkaStr = seconds & "秒"  ' 秒数が59秒までであれば秒数のみ表示
             Case 60 To 3599
                 ' For example, 125 seconds gives 2 minutes and 5 remaining seconds, shown as 2分5秒.
-                jikan = Int(seconds / 60)
-                seconds -= (jikan * 60)
+                minutes = Int(seconds / 60)
+                seconds -= (minutes * 60)
                 If seconds = 0 Then
-                    kekkaStr = jikan & "分"
+                    kekkaStr = minutes & "分"
                 Else
-                    kekkaStr = jikan & "分" & seconds & "秒"
+                    kekkaStr = minutes & "分" & seconds & "秒"
                 End If
             ' Exactly 86400 seconds lands here and is shown as 24時間0分, not as one day.
             Case 3600 To 86400
-                mikka = Int(seconds / 3600)
-                seconds -= (mikka * 3600)
-                jikan = Int(seconds / 60)
-                seconds -= (60 * jikan)
+                hours = Int(seconds / 3600)
+                seconds -= (hours * 3600)
+                minutes = Int(seconds / 60)
+                seconds -= (60 * minutes)
                 If seconds = 0 Then
-                    kekkaStr = mikka & "時間" & jikan & "分"
+                    kekkaStr = hours & "時間" & minutes & "分"
                 Else
-                    kekkaStr = mikka & "時間" & jikan & "分" & seconds & "秒"
+                    kekkaStr = hours & "時間" & minutes & "分" & seconds & "秒"
                 End If
             Case Else
-                ' Here kane counts days, mikka hours and jikan minutes. For example, 90061 seconds
-                ' gives 1日と1時間1分1秒.
-                kane = Int(seconds / 86400)
-                seconds -= (kane * 86400)
-                mikka = Int(seconds / 3600)
-                seconds -= (mikka * 3600)
-                jikan = Int(seconds / 60)
-                seconds -= (60 * jikan)
+                ' For example, 90061 seconds gives 1日と1時間1分1秒.
+                days = Int(seconds / 86400)
+                seconds -= (days * 86400)
+                hours = Int(seconds / 3600)
+                seconds -= (hours * 3600)
+                minutes = Int(seconds / 60)
+                seconds -= (60 * minutes)
                 If seconds = 0 Then
-                    kekkaStr = kane & "日と" & mikka & "時間" & jikan & "分"
+                    kekkaStr = days & "日と" & hours & "時間" & minutes & "分"
                 Else
-                    kekkaStr = kane & "日と" & mikka & "時間" & jikan & "分" & seconds & "秒"
+                    kekkaStr = days & "日と" & hours & "時間" & minutes & "分" & seconds & "秒"
                 End If
         End Select
 
