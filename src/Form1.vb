@@ -358,12 +358,12 @@ mmddyy_Code:
 
         Dim monthS As Integer = 0        '月を入れる変数
         Dim dayStart As Integer = 0       '日を入れる変数
-        Dim townshipStart As Integer = 0   '年を入れる変数
-        Dim newLocation As String = ""
-        Dim newLocation2 As String = ""
+        Dim yearStart As Integer = 0   '年を入れる変数
+        Dim timeStr As String = ""
+        Dim timeStr2 As String = ""
         Dim colonPoint As Integer = 0
-        Dim slashCount As String
-        Dim slashCount2 As String
+        Dim thirdChar As String
+        Dim thirdChar2 As String
 
         Dim s1 As String = ""  '日付＆時刻を成形して代入するための変数
         Dim e1 As String = ""  '日付＆時刻を成形して代入するための変数
@@ -406,7 +406,7 @@ mmddyy_Code:
             kakuninStr = kakuninStr & " 00:00:00"    '// 時間　＝　０とする
             ' Without a time, the year runs from after the second slash up to the space added above.
             Try
-                townshipStart = Split(Mid(kakuninStr, checkPoint + 1), " ")(0)
+                yearStart = Split(Mid(kakuninStr, checkPoint + 1), " ")(0)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
@@ -420,7 +420,7 @@ mmddyy_Code:
                 ' The year runs from after the second slash up to the space and two-digit hour.
                 ' For example, in "09/29/10 08:23:42" the slashes are at 3 and 6 and the colon at
                 ' 12, giving Mid(…, 7, 3) = "10 ", which converts to 10.
-                townshipStart = Mid(kakuninStr, checkPoint + 1, ((colonPoint) - checkPoint) - 3)
+                yearStart = Mid(kakuninStr, checkPoint + 1, ((colonPoint) - checkPoint) - 3)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
@@ -429,13 +429,13 @@ mmddyy_Code:
 
         ' Years below 100 are taken as two-digit years. Years from 100 to 1499 and above 3000 are
         ' rejected.
-        If townshipStart < 100 Then
+        If yearStart < 100 Then
         Else
-            If townshipStart < 1500 Then
+            If yearStart < 1500 Then
                 MsgBox("開始日＆時刻入力形式に誤りがあります。例：11/28/10 14:33:29 など")
                 Exit Sub
             Else
-                If townshipStart > 3000 Then
+                If yearStart > 3000 Then
                     MsgBox("開始日＆時刻入力形式に誤りがあります。例：11/28/10 14:54:58 など")
                     Exit Sub
                 Else
@@ -445,19 +445,19 @@ mmddyy_Code:
         End If
 
         If colonPoint = 0 Then
-            newLocation = "00:00:00"
+            timeStr = "00:00:00"
         Else
             ' This assumes a two-digit hour: the time is taken from two characters before the
             ' first colon to the end.
-            newLocation = Mid(kakuninStr, colonPoint - 2, Len(kakuninStr))
+            timeStr = Mid(kakuninStr, colonPoint - 2, Len(kakuninStr))
         End If
 
-        s1 = townshipStart & "/" & monthS & "/" & dayStart & " " & newLocation
+        s1 = yearStart & "/" & monthS & "/" & dayStart & " " & timeStr
 
         '//　////　ここまで開始時刻を/スラッシュ入りの「たったの1つ」の時間に全て置き換えるスクリプトだよ   /////
 
-        slashCount = Mid(s1, 3, 1)
-        If slashCount = "/" Then
+        thirdChar = Mid(s1, 3, 1)
+        If thirdChar = "/" Then
             ' A year from 10 to 99 leaves "/" as the third character. For example, "10/9/29 …"
             ' becomes "2010/9/29 …".
             s1 = "20" & s1
@@ -504,30 +504,30 @@ mmddyy_Code:
         colonPoint = 0
         colonPoint = InStr(kakuninStr2, ":")       '// 時間があるかないかをチェックする作業
         If colonPoint = 0 Then
-            townshipStart = 0
+            yearStart = 0
             Try
-                townshipStart = Split(Mid(kakuninStr2, checkPoint + 1), " ")(0)
+                yearStart = Split(Mid(kakuninStr2, checkPoint + 1), " ")(0)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
             End Try
         Else
             Try
-                townshipStart = 0
-                townshipStart = Mid(kakuninStr2, checkPoint + 1, (colonPoint - checkPoint) - 3)
+                yearStart = 0
+                yearStart = Mid(kakuninStr2, checkPoint + 1, (colonPoint - checkPoint) - 3)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
             End Try
         End If
 
-        If townshipStart < 100 Then
+        If yearStart < 100 Then
         Else
-            If townshipStart < 1500 Then
+            If yearStart < 1500 Then
                 MsgBox("終了日＆時刻の入力形式に誤りがあります。 入力例：09/29/10 15:14:09 など")
                 Exit Sub
             Else
-                If townshipStart > 3000 Then
+                If yearStart > 3000 Then
                     MsgBox("終了日＆時刻の入力形式に誤りがあります。 入力例：09/29/10 15:14:36 など")
                     Exit Sub
                 Else
@@ -538,18 +538,18 @@ mmddyy_Code:
         End If
 
         If colonPoint = 0 Then
-            newLocation2 = "00:00:00"
+            timeStr2 = "00:00:00"
         Else
-            newLocation2 = Mid(kakuninStr2, colonPoint - 2, Len(kakuninStr2))
+            timeStr2 = Mid(kakuninStr2, colonPoint - 2, Len(kakuninStr2))
         End If
 
-        e1 = townshipStart & "/" & monthS & "/" & dayStart & " " & newLocation2
+        e1 = yearStart & "/" & monthS & "/" & dayStart & " " & timeStr2
 
         '//　////　ここまで終了時刻を/スラッシュ入りの「たったの1つ」の時間に全て置き換えるスクリプトだよ   /////
 
-        slashCount2 = Mid(e1, 3, 1)
+        thirdChar2 = Mid(e1, 3, 1)
 
-        If slashCount2 = "/" Then
+        If thirdChar2 = "/" Then
             e1 = "20" & e1
         Else
         End If
