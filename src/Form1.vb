@@ -236,20 +236,20 @@ Public Class Form1
         Dim kakuninStr2 As String = ""
         Dim kekkaStr As String '結果用文字列
 
-        Dim size As Integer = 0
+        Dim slashPoint As Integer = 0
         Dim checkPoint As Integer = 0
         Dim checkPoint2 As Integer = 0
 
         kakuninStr = Trim(txtStartTime.Text)
-        size = InStr(kakuninStr, "/")
-        If size > 1 Then
+        slashPoint = InStr(kakuninStr, "/")
+        If slashPoint > 1 Then
         Else
             ' No slash, or a slash in the first position, sends the text straight to DateDiff.
             ' This covers the time-only form such as 10:22:30.
             GoTo calculateJanpStart
         End If
-        checkPoint = InStr(size + 1, kakuninStr, "/")
-        If size <> checkPoint Then
+        checkPoint = InStr(slashPoint + 1, kakuninStr, "/")
+        If slashPoint <> checkPoint Then
         Else
             MsgBox("入力形式が間違っています。正しい入力形式で入力して下さい。")
             Exit Sub
@@ -263,16 +263,16 @@ Public Class Form1
         End If
 
 
-        size = 0 : checkPoint = 0 : checkPoint2 = 0
+        slashPoint = 0 : checkPoint = 0 : checkPoint2 = 0
 
         kakuninStr2 = Trim(txtEndTime.Text)
-        size = InStr(kakuninStr2, "/")
-        If size > 1 Then
+        slashPoint = InStr(kakuninStr2, "/")
+        If slashPoint > 1 Then
         Else
             GoTo calculateJanpStart
         End If
-        checkPoint = InStr(size + 1, kakuninStr2, "/")
-        If size <> checkPoint Then
+        checkPoint = InStr(slashPoint + 1, kakuninStr2, "/")
+        If slashPoint <> checkPoint Then
         Else
             MsgBox("入力形式が間違っています。正しい入力形式で入力して下さい。")
             Exit Sub
@@ -286,17 +286,17 @@ Public Class Form1
 
         kakuninStr = ""
         kakuninStr2 = ""
-        size = 0
+        slashPoint = 0
 
-        size = InStr(txtStartTime.Text, "/")
+        slashPoint = InStr(txtStartTime.Text, "/")
 
         ' This checks the untrimmed start text only. A four-digit year ("2010/…") falls through to
         ' the label below unchanged, and the end text is assumed to use the same layout.
-        If size = 5 Then  '// ２０１０／０９２８ など
+        If slashPoint = 5 Then  '// ２０１０／０９２８ など
 
         Else
             Dim longchar As String = Space(255)
-            Dim sTime As Integer
+            Dim monthOrDay As Integer
 
             IniFileName = PathName & "\database.ini"
             IniGet = IniFileHandler.GetPrivateProfileString("btnForm", "style", "mmddyy", longchar, Len(longchar), IniFileName)
@@ -308,18 +308,15 @@ Public Class Form1
             kakuninStr = Trim(txtStartTime.Text)
             kakuninStr2 = Trim(txtEndTime.Text)
 
-            size = 0
+            slashPoint = 0
             checkPoint = 0
             checkPoint2 = 0
 
-            size = InStr(kakuninStr, "/")
-            checkPoint = InStr(size + 1, kakuninStr, "/")
-
-            Dim sizeDiff As Integer = 0
-            sizeDiff = checkPoint - size - 1
+            slashPoint = InStr(kakuninStr, "/")
+            checkPoint = InStr(slashPoint + 1, kakuninStr, "/")
 
             Try
-                sTime = CInt(Mid(kakuninStr, size + 1, sizeDiff))
+                monthOrDay = Mid(kakuninStr, slashPoint + 1, checkPoint - slashPoint - 1)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
@@ -327,9 +324,9 @@ Public Class Form1
 
             ' In year/month/day style, a middle field up to 12 goes to DateDiff as typed. A value
             ' from 13 to 31 can only be a day, so the text is reordered as month/day/year.
-            If sTime < 13 Then
+            If monthOrDay < 13 Then
                 GoTo calculateJanpStart
-            ElseIf sTime > 31 Then
+            ElseIf monthOrDay > 31 Then
                 MsgBox("入力形式を確認して下さい。例：2010/09/29 13:28 など")
                 Exit Sub
             Else
@@ -369,16 +366,16 @@ mmddyy_Code:
         Dim e1 As String = ""  '日付＆時刻を成形して代入するための変数
 
         kakuninStr = Trim(txtStartTime.Text)
-        size = 0
+        slashPoint = 0
         checkPoint = 0
 
         '// MM/dd/yyyy IN 05/03/10 09:34:39
 
-        size = InStr(kakuninStr, "/")
-        checkPoint = InStr(size + 1, kakuninStr, "/")
+        slashPoint = InStr(kakuninStr, "/")
+        checkPoint = InStr(slashPoint + 1, kakuninStr, "/")
 
         Try
-            monthS = Mid(kakuninStr, 1, size - 1)             '// 月
+            monthS = Mid(kakuninStr, 1, slashPoint - 1)             '// 月
         Catch ex As Exception
             MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
             Exit Sub
@@ -390,7 +387,7 @@ mmddyy_Code:
         End If
 
         Try
-            dayStart = Mid(kakuninStr, size + 1, checkPoint - size - 1) '// 日
+            dayStart = Mid(kakuninStr, slashPoint + 1, checkPoint - slashPoint - 1) '// 日
         Catch ex As Exception
             MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
             Exit Sub
@@ -467,17 +464,17 @@ mmddyy_Code:
         ''// 終了時刻の計算処理
 
         kakuninStr2 = Trim(txtEndTime.Text)
-        size = 0
+        slashPoint = 0
         checkPoint = 0
 
         '// MM/dd/yyyy IN 05/03/10 09:34:39
 
-        size = InStr(kakuninStr2, "/")
-        checkPoint = InStr(size + 1, kakuninStr2, "/")
+        slashPoint = InStr(kakuninStr2, "/")
+        checkPoint = InStr(slashPoint + 1, kakuninStr2, "/")
 
         monthS = 0
         Try
-            monthS = Mid(kakuninStr2, 1, size - 1)             '//月
+            monthS = Mid(kakuninStr2, 1, slashPoint - 1)             '//月
         Catch ex As Exception
             MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
             Exit Sub
@@ -490,7 +487,7 @@ mmddyy_Code:
 
         dayStart = 0
         Try
-            dayStart = Mid(kakuninStr2, size + 1, checkPoint - size - 1) '// 日
+            dayStart = Mid(kakuninStr2, slashPoint + 1, checkPoint - slashPoint - 1) '// 日
         Catch ex As Exception
             MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
             Exit Sub
