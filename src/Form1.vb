@@ -230,8 +230,8 @@ Public Class Form1
 
     End Sub
 
-    'Button2がクリックされた時の処理
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles keisanKekka.Click
+    '計算ボタンがクリックされた時の処理
+    Private Sub keisanKekka_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles keisanKekka.Click
         Dim kakuninStr As String = ""
         Dim kakuninStr2 As String = ""
         Dim kekkaStr As String '結果用文字列
