@@ -353,9 +353,9 @@ calculateJanpStart:
 
 mmddyy_Code:
 
-        Dim monthS As Integer = 0        '月を入れる変数
-        Dim dayStart As Integer = 0       '日を入れる変数
-        Dim yearStart As Integer = 0   '年を入れる変数
+        Dim monthNum As Integer = 0        '月を入れる変数
+        Dim dayNum As Integer = 0       '日を入れる変数
+        Dim yearNum As Integer = 0   '年を入れる変数
         Dim timeStr As String = ""
         Dim timeStr2 As String = ""
         Dim colonPoint As Integer = 0
@@ -375,24 +375,24 @@ mmddyy_Code:
         checkPoint = InStr(slashPoint + 1, kakuninStr, "/")
 
         Try
-            monthS = Mid(kakuninStr, 1, slashPoint - 1)             '// 月
+            monthNum = Mid(kakuninStr, 1, slashPoint - 1)             '// 月
         Catch ex As Exception
             MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
             Exit Sub
         End Try
-        If monthS < 13 Then
+        If monthNum < 13 Then
         Else
             MsgBox("開始日＆時刻の入力形式に誤りがあります。入力例：11/28/10 14:18:17 など")
             Exit Sub
         End If
 
         Try
-            dayStart = Mid(kakuninStr, slashPoint + 1, checkPoint - slashPoint - 1) '// 日
+            dayNum = Mid(kakuninStr, slashPoint + 1, checkPoint - slashPoint - 1) '// 日
         Catch ex As Exception
             MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
             Exit Sub
         End Try
-        If dayStart < 32 Then
+        If dayNum < 32 Then
         Else
             MsgBox("開始日＆時刻入力形式に誤りがあります。例：11/28/10 14:22:08 など")
             Exit Sub
@@ -403,7 +403,7 @@ mmddyy_Code:
             kakuninStr = kakuninStr & " 00:00:00"    '// 時間　＝　０とする
             ' Without a time, the year runs from after the second slash up to the space added above.
             Try
-                yearStart = Split(Mid(kakuninStr, checkPoint + 1), " ")(0)
+                yearNum = Split(Mid(kakuninStr, checkPoint + 1), " ")(0)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
@@ -417,7 +417,7 @@ mmddyy_Code:
                 ' The year runs from after the second slash up to the space and two-digit hour.
                 ' For example, in "09/29/10 08:23:42" the slashes are at 3 and 6 and the colon at
                 ' 12, giving Mid(…, 7, 3) = "10 ", which converts to 10.
-                yearStart = Mid(kakuninStr, checkPoint + 1, ((colonPoint) - checkPoint) - 3)
+                yearNum = Mid(kakuninStr, checkPoint + 1, ((colonPoint) - checkPoint) - 3)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
@@ -426,13 +426,13 @@ mmddyy_Code:
 
         ' Years below 100 are taken as two-digit years. Years from 100 to 1499 and above 3000 are
         ' rejected.
-        If yearStart < 100 Then
+        If yearNum < 100 Then
         Else
-            If yearStart < 1500 Then
+            If yearNum < 1500 Then
                 MsgBox("開始日＆時刻入力形式に誤りがあります。例：11/28/10 14:33:29 など")
                 Exit Sub
             Else
-                If yearStart > 3000 Then
+                If yearNum > 3000 Then
                     MsgBox("開始日＆時刻入力形式に誤りがあります。例：11/28/10 14:54:58 など")
                     Exit Sub
                 Else
@@ -449,7 +449,7 @@ mmddyy_Code:
             timeStr = Mid(kakuninStr, colonPoint - 2, Len(kakuninStr))
         End If
 
-        s1 = yearStart & "/" & monthS & "/" & dayStart & " " & timeStr
+        s1 = yearNum & "/" & monthNum & "/" & dayNum & " " & timeStr
 
         '//　////　ここまで開始時刻を/スラッシュ入りの「たったの1つ」の時間に全て置き換えるスクリプトだよ   /////
 
@@ -472,27 +472,27 @@ mmddyy_Code:
         slashPoint = InStr(kakuninStr2, "/")
         checkPoint = InStr(slashPoint + 1, kakuninStr2, "/")
 
-        monthS = 0
+        monthNum = 0
         Try
-            monthS = Mid(kakuninStr2, 1, slashPoint - 1)             '//月
+            monthNum = Mid(kakuninStr2, 1, slashPoint - 1)             '//月
         Catch ex As Exception
             MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
             Exit Sub
         End Try
-        If monthS < 13 Then
+        If monthNum < 13 Then
         Else
             MsgBox("終了日＆時刻の入力形式に誤りがあります。 入力例：09/29/10 15:06:59 など")
             Exit Sub
         End If
 
-        dayStart = 0
+        dayNum = 0
         Try
-            dayStart = Mid(kakuninStr2, slashPoint + 1, checkPoint - slashPoint - 1) '// 日
+            dayNum = Mid(kakuninStr2, slashPoint + 1, checkPoint - slashPoint - 1) '// 日
         Catch ex As Exception
             MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
             Exit Sub
         End Try
-        If dayStart < 32 Then
+        If dayNum < 32 Then
         Else
             MsgBox("終了日＆時刻の入力形式に誤りがあります。 入力例：09/29/10 15:08:29 など")
             Exit Sub
@@ -501,30 +501,30 @@ mmddyy_Code:
         colonPoint = 0
         colonPoint = InStr(kakuninStr2, ":")       '// 時間があるかないかをチェックする作業
         If colonPoint = 0 Then
-            yearStart = 0
+            yearNum = 0
             Try
-                yearStart = Split(Mid(kakuninStr2, checkPoint + 1), " ")(0)
+                yearNum = Split(Mid(kakuninStr2, checkPoint + 1), " ")(0)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
             End Try
         Else
             Try
-                yearStart = 0
-                yearStart = Mid(kakuninStr2, checkPoint + 1, (colonPoint - checkPoint) - 3)
+                yearNum = 0
+                yearNum = Mid(kakuninStr2, checkPoint + 1, (colonPoint - checkPoint) - 3)
             Catch ex As Exception
                 MsgBox("正しい入力形式で入力して下さい。", MsgBoxStyle.OkOnly, "Error")
                 Exit Sub
             End Try
         End If
 
-        If yearStart < 100 Then
+        If yearNum < 100 Then
         Else
-            If yearStart < 1500 Then
+            If yearNum < 1500 Then
                 MsgBox("終了日＆時刻の入力形式に誤りがあります。 入力例：09/29/10 15:14:09 など")
                 Exit Sub
             Else
-                If yearStart > 3000 Then
+                If yearNum > 3000 Then
                     MsgBox("終了日＆時刻の入力形式に誤りがあります。 入力例：09/29/10 15:14:36 など")
                     Exit Sub
                 Else
@@ -540,7 +540,7 @@ mmddyy_Code:
             timeStr2 = Mid(kakuninStr2, colonPoint - 2, Len(kakuninStr2))
         End If
 
-        e1 = yearStart & "/" & monthS & "/" & dayStart & " " & timeStr2
+        e1 = yearNum & "/" & monthNum & "/" & dayNum & " " & timeStr2
 
         '//　////　ここまで終了時刻を/スラッシュ入りの「たったの1つ」の時間に全て置き換えるスクリプトだよ   /////
 
